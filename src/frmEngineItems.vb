@@ -287,10 +287,10 @@ Public Class frmEngineItems
         objSR.Close()
 
         If File.Exists(strWallpaper) = True Then
-            PictureBox1.Image = System.Drawing.Image.FromFile(strWallpaper)
+            PictureBox1.Image = System.Drawing.Image.FromFile(Path.GetFullPath(strWallpaper))
             ' The wallpaper is always set from a BMP copy saved in the program folder, whatever
             ' the format of the chosen picture.
-            PictureBox1.Image.Save(My.Application.Info.DirectoryPath & "\wp.bmp", System.Drawing.Imaging.ImageFormat.Bmp)
+            PictureBox1.Image.Save(Path.GetFullPath(My.Application.Info.DirectoryPath & "\wp.bmp"), System.Drawing.Imaging.ImageFormat.Bmp)
             SystemParametersInfo(SPI_SETDESKWALLPAPER, 0, My.Application.Info.DirectoryPath & "\wp.bmp", 0)
             ' The image is disposed only after the wallpaper call, because the copy must be saved
             ' first.
