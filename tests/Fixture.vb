@@ -41,6 +41,16 @@ Module Fixture
         Return If(File.Exists(WallpaperRecord), File.ReadAllLines(WallpaperRecord), New String() {})
     End Function
 
+    ''' <summary>
+    ''' Disposes an engine form and its tray icon. Mono's NotifyIcon is not in the form's
+    ''' components, and left to its finalizer it reaches for the display after the runner closed it.
+    ''' </summary>
+    Public Sub CloseEngine(ByVal engine As frmEngineItems)
+        If engine Is Nothing Then Return
+        engine.NotifyIcon1.Dispose()
+        engine.Dispose()
+    End Sub
+
     Public Function OpenForms(Of T As Form)() As T()
         Return Application.OpenForms.OfType(Of T)().ToArray()
     End Function

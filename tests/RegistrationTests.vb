@@ -2,6 +2,7 @@ Imports Microsoft.Win32
 Imports AccuWallpaper
 
 Public Class RegistrationTests
+    Implements IDisposable
 
     <Fact>
     Public Sub IsRegistered_OnlyWithTheNameCodeAndActivationKeyStored()
@@ -43,6 +44,10 @@ Public Class RegistrationTests
         Assert.NotEqual("Register", engine.RegisterToolStripMenuItem.Text)
         engine.RegisterToolStripMenuItem.PerformClick()
         Assert.Empty(OpenForms(Of frmRegister)())
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CloseEngine(Global.AccuWallpaper.My.MyProject.Forms.m_frmEngineItems)
     End Sub
 
 End Class

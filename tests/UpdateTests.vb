@@ -2,6 +2,9 @@ Imports System.Drawing
 Imports AccuWallpaper
 
 Public Class UpdateTests
+    Implements IDisposable
+
+    Private ReadOnly engine As New frmEngineItems
 
     <Fact>
     Public Sub Update_SetsThePictureOfTheWeather_AndNothingAgainWhileItStays()
@@ -16,19 +19,17 @@ Public Class UpdateTests
         SetWeather("KDSM Light Rain")
         File.Delete(WallpaperRecord)
 
-        Using engine As New frmEngineItems
-            engine.Timer1_Tick(engine, EventArgs.Empty)
+        engine.Timer1_Tick(engine, EventArgs.Empty)
 
-            Assert.Equal("AccuWallpaper: Light Rain", engine.NotifyIcon1.Text)
-            Using wallpaper As New Bitmap(Path.Combine(ProgramFolder, "wp.bmp"))
-                Assert.Equal(New Size(8, 6), wallpaper.Size)
-                Assert.Equal(Color.Red.ToArgb(), wallpaper.GetPixel(4, 3).ToArgb())
-            End Using
-            Assert.Equal({ProgramFolder & "\wp.bmp"}, WallpapersSet())
-
-            engine.Timer1_Tick(engine, EventArgs.Empty)
-            Assert.Single(WallpapersSet())
+        Assert.Equal("AccuWallpaper: Light Rain", engine.NotifyIcon1.Text)
+        Using wallpaper As New Bitmap(Path.Combine(ProgramFolder, "wp.bmp"))
+            Assert.Equal(New Size(8, 6), wallpaper.Size)
+            Assert.Equal(Color.Red.ToArgb(), wallpaper.GetPixel(4, 3).ToArgb())
         End Using
+        Assert.Equal({ProgramFolder & "\wp.bmp"}, WallpapersSet())
+
+        engine.Timer1_Tick(engine, EventArgs.Empty)
+        Assert.Single(WallpapersSet())
     End Sub
 
     <Fact>
@@ -37,12 +38,14 @@ Public Class UpdateTests
         SetWeather("KDSM Light Rain")
         File.Delete(WallpaperRecord)
 
-        Using engine As New frmEngineItems
-            engine.Timer1_Tick(engine, EventArgs.Empty)
+        engine.Timer1_Tick(engine, EventArgs.Empty)
 
-            Assert.Equal("AccuWallpaper", engine.NotifyIcon1.Text)
-            Assert.Empty(WallpapersSet())
-        End Using
+        Assert.Equal("AccuWallpaper", engine.NotifyIcon1.Text)
+        Assert.Empty(WallpapersSet())
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CloseEngine(engine)
     End Sub
 
 End Class

@@ -1,6 +1,7 @@
 Imports AccuWallpaper
 
 Public Class WindowTests
+    Implements IDisposable
 
     <Fact>
     Public Sub FirstRun_ListsTheStateStationsSorted_AndOKSavesTheStationFeedAndDefaultPictures()
@@ -67,6 +68,10 @@ Public Class WindowTests
         Assert.Equal("Version " & program.Version.ToString(), about.lblVersion.Text)
         about.cmdOK.PerformClick()
         Assert.Empty(OpenForms(Of frmAbout)())
+    End Sub
+
+    Public Sub Dispose() Implements IDisposable.Dispose
+        CloseEngine(Global.AccuWallpaper.My.MyProject.Forms.m_frmEngineItems)
     End Sub
 
 End Class
