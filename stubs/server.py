@@ -58,11 +58,12 @@ class Handler(BaseHTTPRequestHandler):
     def do_GET(self):
         path = urlsplit(self.path).path
         feed = re.search(r"/([A-Za-z0-9]+)\.xml$", path)
-        weather = current_weather(feed.group(1).upper()) if feed else None
+        station_id = feed.group(1).upper() if feed else None
+        weather = current_weather(station_id) if feed else None
         if path.endswith("/activationkey.php"):
             self.answer(200, "text/html", "nomatch")
         elif weather is not None:
-            self.answer(200, "text/xml", observation(feed.group(1).upper(), weather))
+            self.answer(200, "text/xml", observation(station_id, weather))
         else:
             self.answer(404, "text/plain", "Not Found")
 

@@ -33,7 +33,6 @@ Public Class RegistrationTests
     Public Sub RegisterItem_OpensTheRegisterWindow_UntilNowRegisteredNamesTheUser()
         Registry.LocalMachine.CreateSubKey("SOFTWARE\AccuWallpaper").Close()
         Dim engine As frmEngineItems = Global.AccuWallpaper.My.MyProject.Forms.frmEngineItems
-        engine.RegisterToolStripMenuItem.Text = "Register"
 
         engine.RegisterToolStripMenuItem.PerformClick()
         Dim register As frmRegister = Assert.Single(OpenForms(Of frmRegister)())
