@@ -98,128 +98,134 @@ Public Class frmEngineItems
 
         'There must be a change in the weather or there's no point in checking
         If strCurrentWeather <> Me.Tag Then
-            'Loop through each of our "conditions" - first off are FAIR and CLEAR (3)
+            ' A reader left open by an exception, such as a picture that cannot be loaded, is
+            ' closed all the same.
+            Try
+                'Loop through each of our "conditions" - first off are FAIR and CLEAR (3)
 
-            objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\FairClear.txt")
-            ' Every line of every group file is compared, and SetWallpaper runs for each match. If
-            ' a condition is listed in more than one file, the group checked last decides the
-            ' wallpaper.
-            Do While objSR.Peek <> -1
-                If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("FairClear")
-            Loop
-            objSR.Close()
+                objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\FairClear.txt")
+                ' Every line of every group file is compared, and SetWallpaper runs for each match. If
+                ' a condition is listed in more than one file, the group checked last decides the
+                ' wallpaper.
+                Do While objSR.Peek <> -1
+                    If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("FairClear")
+                Loop
+                objSR.Close()
 
-            'A Few Clouds
-            objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\AFewClouds.txt")
-            Do While objSR.Peek <> -1
-                If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("AFewClouds")
-            Loop
-            objSR.Close()
+                'A Few Clouds
+                objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\AFewClouds.txt")
+                Do While objSR.Peek <> -1
+                    If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("AFewClouds")
+                Loop
+                objSR.Close()
 
-            'Partly Cloudy
-            objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\PartlyCloudy.txt")
-            Do While objSR.Peek <> -1
-                If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("PartlyCloudy")
-            Loop
-            objSR.Close()
+                'Partly Cloudy
+                objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\PartlyCloudy.txt")
+                Do While objSR.Peek <> -1
+                    If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("PartlyCloudy")
+                Loop
+                objSR.Close()
 
-            'Mostly Cloudy
-            objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\MostlyCloudy.txt")
-            Do While objSR.Peek <> -1
-                If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("MostlyCloudy")
-            Loop
-            objSR.Close()
+                'Mostly Cloudy
+                objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\MostlyCloudy.txt")
+                Do While objSR.Peek <> -1
+                    If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("MostlyCloudy")
+                Loop
+                objSR.Close()
 
-            'Overcast
-            objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\Overcast.txt")
-            Do While objSR.Peek <> -1
-                If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("Overcast")
-            Loop
-            objSR.Close()
+                'Overcast
+                objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\Overcast.txt")
+                Do While objSR.Peek <> -1
+                    If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("Overcast")
+                Loop
+                objSR.Close()
 
-            'Fog/Mist
-            objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\FogMist.txt")
-            Do While objSR.Peek <> -1
-                If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("FogMist")
-            Loop
-            objSR.Close()
+                'Fog/Mist
+                objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\FogMist.txt")
+                Do While objSR.Peek <> -1
+                    If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("FogMist")
+                Loop
+                objSR.Close()
 
-            'Smoke
-            objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\Smoke.txt")
-            Do While objSR.Peek <> -1
-                If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("Smoke")
-            Loop
-            objSR.Close()
+                'Smoke
+                objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\Smoke.txt")
+                Do While objSR.Peek <> -1
+                    If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("Smoke")
+                Loop
+                objSR.Close()
 
-            'Ice/Pellets/Hail
-            objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\IcePelletsHail.txt")
-            Do While objSR.Peek <> -1
-                If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("IcePelletsHail")
-            Loop
-            objSR.Close()
+                'Ice/Pellets/Hail
+                objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\IcePelletsHail.txt")
+                Do While objSR.Peek <> -1
+                    If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("IcePelletsHail")
+                Loop
+                objSR.Close()
 
-            'Freezing Rain
-            objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\FreezingRain.txt")
-            Do While objSR.Peek <> -1
-                If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("FreezingRain")
-            Loop
-            objSR.Close()
+                'Freezing Rain
+                objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\FreezingRain.txt")
+                Do While objSR.Peek <> -1
+                    If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("FreezingRain")
+                Loop
+                objSR.Close()
 
-            'Snow
-            objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\Snow.txt")
-            Do While objSR.Peek <> -1
-                If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("Snow")
-            Loop
-            objSR.Close()
+                'Snow
+                objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\Snow.txt")
+                Do While objSR.Peek <> -1
+                    If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("Snow")
+                Loop
+                objSR.Close()
 
-            'Light Rain
-            objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\LightRain.txt")
-            Do While objSR.Peek <> -1
-                If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("LightRain")
-            Loop
-            objSR.Close()
+                'Light Rain
+                objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\LightRain.txt")
+                Do While objSR.Peek <> -1
+                    If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("LightRain")
+                Loop
+                objSR.Close()
 
-            'Rain
-            objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\Rain.txt")
-            Do While objSR.Peek <> -1
-                If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("Rain")
-            Loop
-            objSR.Close()
+                'Rain
+                objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\Rain.txt")
+                Do While objSR.Peek <> -1
+                    If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("Rain")
+                Loop
+                objSR.Close()
 
-            'Thunderstorm
-            objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\Thunderstorm.txt")
-            Do While objSR.Peek <> -1
-                If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("Thunderstorm")
-            Loop
-            objSR.Close()
+                'Thunderstorm
+                objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\Thunderstorm.txt")
+                Do While objSR.Peek <> -1
+                    If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("Thunderstorm")
+                Loop
+                objSR.Close()
 
-            'Dust
-            objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\Dust.txt")
-            Do While objSR.Peek <> -1
-                If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("Dust")
-            Loop
-            objSR.Close()
+                'Dust
+                objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\Dust.txt")
+                Do While objSR.Peek <> -1
+                    If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("Dust")
+                Loop
+                objSR.Close()
 
-            'Haze
-            objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\Haze.txt")
-            Do While objSR.Peek <> -1
-                If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("Haze")
-            Loop
-            objSR.Close()
+                'Haze
+                objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\Haze.txt")
+                Do While objSR.Peek <> -1
+                    If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("Haze")
+                Loop
+                objSR.Close()
 
-            'Windy
-            objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\Windy.txt")
-            Do While objSR.Peek <> -1
-                If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("Windy")
-            Loop
-            objSR.Close()
+                'Windy
+                objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\Windy.txt")
+                Do While objSR.Peek <> -1
+                    If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("Windy")
+                Loop
+                objSR.Close()
 
-            'Funnel Cloud
-            objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\FunnelCloud.txt")
-            Do While objSR.Peek <> -1
-                If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("FunnelCloud")
-            Loop
-            objSR.Close()
+                'Funnel Cloud
+                objSR = File.OpenText(My.Application.Info.DirectoryPath & "\Conditions\FunnelCloud.txt")
+                Do While objSR.Peek <> -1
+                    If strCurrentWeather = objSR.ReadLine() Then SetWallpaper("FunnelCloud")
+                Loop
+                objSR.Close()
+            Finally
+                objSR.Close()
+            End Try
 
             'Set the current weather
             Me.Tag = strCurrentWeather

@@ -104,10 +104,9 @@ Public Class frmFirstRun
                 objWriter.WriteLine("State" & Chr(9) & Chr(9) & "= " & lstState.Text)
                 xNodeList = xDoc.SelectNodes("/wx_station_index/station")
                 For Each xNode In xNodeList
-                    ' Matches by name across every state and does not stop at the first hit, so
-                    ' the last station in list.xml with that name wins. With no match, Station is
-                    ' written empty.
-                    If xNode.ChildNodes.Item(2).InnerText = lstWeatherStation.SelectedItem.ToString Then
+                    ' Matches by name among the chosen state's stations. With no match,
+                    ' Station is written empty.
+                    If xNode.ChildNodes.Item(2).InnerText = lstWeatherStation.SelectedItem.ToString AndAlso xNode.ChildNodes.Item(1).InnerText = strStateAbr(lstState.SelectedIndex) Then
                         strStationCode = xNode.ChildNodes.Item(7).InnerText
                     End If
                 Next

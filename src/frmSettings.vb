@@ -239,6 +239,12 @@ Public Class frmSettings
     Private Sub cmdApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdApply.Click
         Dim f_ObjStream As StreamWriter
         Dim strUpDir As String = "" 'Declare strings
+        ' A state change clears the station list, so a station must be chosen again before the
+        ' old file is replaced.
+        If lstWeatherStation.Text = "" Then
+            MsgBox("You must select a weather station.", vbInformation, "Selection Required")
+            Exit Sub
+        End If
         If File.Exists(My.Application.Info.DirectoryPath & "\settings.cfg") Then
             Kill(My.Application.Info.DirectoryPath & "\settings.cfg")
         End If
@@ -248,10 +254,10 @@ Public Class frmSettings
         ' still reads back whole because only the first "=" is used.
         f_ObjStream.WriteLine("State" & vbTab & vbTab & "= " & lstState.Text) 'Record state
         xNodeList = xDoc.SelectNodes("/wx_station_index/station")
-        ' If several stations share the selected name, the last match wins. If none matches,
-        ' strUpDir stays empty and an empty Station value is saved.
+        ' The station is matched by name within the selected state. If none matches, strUpDir
+        ' stays empty and an empty Station value is saved.
         For Each xNode In xNodeList 'Loop for station
-            If xNode.ChildNodes.Item(2).InnerText = lstWeatherStation.SelectedItem.ToString Then
+            If xNode.ChildNodes.Item(2).InnerText = lstWeatherStation.SelectedItem.ToString AndAlso xNode.ChildNodes.Item(1).InnerText = strStateAbr(lstState.SelectedIndex) Then
                 strUpDir = xNode.ChildNodes.Item(7).InnerText
             End If
         Next

@@ -51,6 +51,22 @@ Module Fixture
         engine.Dispose()
     End Sub
 
+    ''' <summary>Runs a click that shows a message box, closes the box and returns its title.</summary>
+    Public Function CloseMessageBoxOf(ByVal click As Action) As String
+        Dim title As String = Nothing
+        Using closer As New Timer With {.Interval = 200}
+            AddHandler closer.Tick, Sub()
+                                        Dim box As Form = Application.OpenForms.Cast(Of Form)().FirstOrDefault(Function(form) form.Modal)
+                                        If box Is Nothing Then Return
+                                        title = box.Text
+                                        box.Close()
+                                    End Sub
+            closer.Start()
+            click()
+        End Using
+        Return title
+    End Function
+
     Public Function OpenForms(Of T As Form)() As T()
         Return Application.OpenForms.OfType(Of T)().ToArray()
     End Function

@@ -10,26 +10,27 @@ Public Class WindowTests
 
         Using firstRun As New frmFirstRun
             firstRun.Show()
-            firstRun.lstState.SelectedIndex = firstRun.lstState.Items.IndexOf("Iowa")
-            Assert.Equal({"Cedar Rapids Municipal Airport", "Des Moines International Airport"}, firstRun.lstWeatherStation.Items.Cast(Of String)())
+            firstRun.lstState.SelectedIndex = firstRun.lstState.Items.IndexOf("Kansas")
+            Assert.Equal({"Lawrence Municipal Airport", "Wichita Mid-Continent Airport"}, firstRun.lstWeatherStation.Items.Cast(Of String)())
 
-            firstRun.lstWeatherStation.SelectedItem = "Des Moines International Airport"
+            ' Massachusetts, later in list.xml, has a station of the same name
+            firstRun.lstWeatherStation.SelectedItem = "Lawrence Municipal Airport"
             firstRun.cmdOK.PerformClick()
         End Using
 
-        Assert.Equal({"Iowa", FeedUrl("KDSM")}.Concat(DefaultPictures()), SettingsValues())
+        Assert.Equal({"Kansas", FeedUrl("KLWC")}.Concat(DefaultPictures()), SettingsValues())
     End Sub
 
     <Fact>
     Public Sub Settings_LoadsTheFile_AndApplyWritesTheDefaultPicturesInTheSameOrder()
         Dim pictures As String() = Groups.Select(Function(group) "/pictures/" & group & ".png").ToArray()
-        WriteSettings("Iowa", "KDSM", pictures)
+        WriteSettings("Kansas", "KLWC", pictures)
         SetWeather()
 
         Using settings As New frmSettings
             settings.Show()
-            Assert.Equal("Iowa", settings.lstState.Text)
-            Assert.Equal("Des Moines International Airport", settings.lstWeatherStation.SelectedItem)
+            Assert.Equal("Kansas", settings.lstState.Text)
+            Assert.Equal("Lawrence Municipal Airport", settings.lstWeatherStation.SelectedItem)
             Assert.Equal(pictures.First(), settings.txtFairClear.Text)
             Assert.Equal(pictures.Last(), settings.txtFunnelCloud.Text)
 
@@ -37,7 +38,21 @@ Public Class WindowTests
             settings.cmdApply.PerformClick()
         End Using
 
-        Assert.Equal({"Iowa", FeedUrl("KDSM")}.Concat(DefaultPictures()), SettingsValues())
+        Assert.Equal({"Kansas", FeedUrl("KLWC")}.Concat(DefaultPictures()), SettingsValues())
+    End Sub
+
+    <Fact>
+    Public Sub Settings_ApplyAfterAStateChangeWithNoStationChosen_AsksForOneAndKeepsTheFile()
+        WriteSettings("Iowa", "KDSM", DefaultPictures())
+        Dim before As String = File.ReadAllText(SettingsFile)
+
+        Using settings As New frmSettings
+            settings.Show()
+            settings.lstState.Text = "Texas"
+            Assert.Equal("Selection Required", CloseMessageBoxOf(AddressOf settings.cmdApply.PerformClick))
+        End Using
+
+        Assert.Equal(before, File.ReadAllText(SettingsFile))
     End Sub
 
     <Fact>
