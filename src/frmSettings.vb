@@ -238,7 +238,7 @@ Public Class frmSettings
     End Sub
     Private Sub cmdApply_Click(ByVal sender As System.Object, ByVal e As System.EventArgs) Handles cmdApply.Click
         Dim f_ObjStream As StreamWriter
-        Dim strUpDir As String = "" 'Declare strings
+        Dim strStationCode As String = "" 'Declare strings
         ' A state change clears the station list, so a station must be chosen again before the
         ' old file is replaced.
         If lstWeatherStation.Text = "" Then
@@ -254,14 +254,14 @@ Public Class frmSettings
         ' still reads back whole because only the first "=" is used.
         f_ObjStream.WriteLine("State" & vbTab & vbTab & "= " & lstState.Text) 'Record state
         xNodeList = xDoc.SelectNodes("/wx_station_index/station")
-        ' The station is matched by name within the selected state. If none matches, strUpDir
-        ' stays empty and an empty Station value is saved.
+        ' The station is matched by name within the selected state. If none matches,
+        ' strStationCode stays empty and an empty Station value is saved.
         For Each xNode In xNodeList 'Loop for station
             If xNode.ChildNodes.Item(2).InnerText = lstWeatherStation.SelectedItem.ToString AndAlso xNode.ChildNodes.Item(1).InnerText = strStateAbr(lstState.SelectedIndex) Then
-                strUpDir = xNode.ChildNodes.Item(7).InnerText
+                strStationCode = xNode.ChildNodes.Item(7).InnerText
             End If
         Next
-        f_ObjStream.WriteLine("Station" & vbTab & vbTab & "= " & strUpDir) 'Record station
+        f_ObjStream.WriteLine("Station" & vbTab & vbTab & "= " & strStationCode) 'Record station
         f_ObjStream.WriteLine("Fair Clear" & vbTab & "= " & txtFairClear.Text)
         f_ObjStream.WriteLine("A Few Clouds" & vbTab & "= " & txtAFewClouds.Text)
         f_ObjStream.WriteLine("Partly Cloudy" & vbTab & "= " & txtPartlyCloudy.Text)
