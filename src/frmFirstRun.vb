@@ -101,7 +101,7 @@ Public Class frmFirstRun
                 ' CreateText replaces any existing settings.cfg.
                 Dim objWriter As StreamWriter = File.CreateText(My.Application.Info.DirectoryPath & "\settings.cfg")
                 ' Each line is a key, tabs for alignment, then "= " and the value.
-                objWriter.WriteLine("State" & Chr(9) & Chr(9) & "= " & lstState.Text)
+                objWriter.WriteLine("State" & vbTab & vbTab & "= " & lstState.Text)
                 xNodeList = xDoc.SelectNodes("/wx_station_index/station")
                 For Each xNode In xNodeList
                     ' Matches by name among the chosen state's stations. With no match,
@@ -110,24 +110,24 @@ Public Class frmFirstRun
                         strStationCode = xNode.ChildNodes.Item(7).InnerText
                     End If
                 Next
-                objWriter.WriteLine("Station" & Chr(9) & Chr(9) & "= " & strStationCode)
-                objWriter.WriteLine("Fair Clear" & Chr(9) & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "FairClear.jpg")
-                objWriter.WriteLine("A Few Clouds" & Chr(9) & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "AFewClouds.jpg")
-                objWriter.WriteLine("Partly Cloudy" & Chr(9) & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "PartlyCloudy.jpg")
-                objWriter.WriteLine("Mostly Cloudy" & Chr(9) & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "MostlyCloudy.jpg")
-                objWriter.WriteLine("Overcast" & Chr(9) & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "Overcast.jpg")
-                objWriter.WriteLine("Fog/Mist" & Chr(9) & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "FogMist.jpg")
-                objWriter.WriteLine("Smoke" & Chr(9) & Chr(9) & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "Smoke.jpg")
+                objWriter.WriteLine("Station" & vbTab & vbTab & "= " & strStationCode)
+                objWriter.WriteLine("Fair Clear" & vbTab & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "FairClear.jpg")
+                objWriter.WriteLine("A Few Clouds" & vbTab & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "AFewClouds.jpg")
+                objWriter.WriteLine("Partly Cloudy" & vbTab & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "PartlyCloudy.jpg")
+                objWriter.WriteLine("Mostly Cloudy" & vbTab & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "MostlyCloudy.jpg")
+                objWriter.WriteLine("Overcast" & vbTab & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "Overcast.jpg")
+                objWriter.WriteLine("Fog/Mist" & vbTab & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "FogMist.jpg")
+                objWriter.WriteLine("Smoke" & vbTab & vbTab & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "Smoke.jpg")
                 objWriter.WriteLine("Ice Pellets/Hail" & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "IcePelletsHail.jpg")
-                objWriter.WriteLine("Freezing Rain" & Chr(9) & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "FreezingRain.jpg")
-                objWriter.WriteLine("Snow" & Chr(9) & Chr(9) & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "Snow.jpg")
-                objWriter.WriteLine("Light Rain" & Chr(9) & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "LightRain.jpg")
-                objWriter.WriteLine("Rain" & Chr(9) & Chr(9) & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "Rain.jpg")
-                objWriter.WriteLine("Thunderstorm" & Chr(9) & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "Thunderstorm.jpg")
-                objWriter.WriteLine("Dust" & Chr(9) & Chr(9) & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "Dust.jpg")
-                objWriter.WriteLine("Haze" & Chr(9) & Chr(9) & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "Haze.jpg")
-                objWriter.WriteLine("Windy" & Chr(9) & Chr(9) & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "Windy.jpg")
-                objWriter.WriteLine("Funnel Cloud" & Chr(9) & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "FunnelCloud.jpg")
+                objWriter.WriteLine("Freezing Rain" & vbTab & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "FreezingRain.jpg")
+                objWriter.WriteLine("Snow" & vbTab & vbTab & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "Snow.jpg")
+                objWriter.WriteLine("Light Rain" & vbTab & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "LightRain.jpg")
+                objWriter.WriteLine("Rain" & vbTab & vbTab & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "Rain.jpg")
+                objWriter.WriteLine("Thunderstorm" & vbTab & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "Thunderstorm.jpg")
+                objWriter.WriteLine("Dust" & vbTab & vbTab & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "Dust.jpg")
+                objWriter.WriteLine("Haze" & vbTab & vbTab & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "Haze.jpg")
+                objWriter.WriteLine("Windy" & vbTab & vbTab & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "Windy.jpg")
+                objWriter.WriteLine("Funnel Cloud" & vbTab & "= " & My.Application.Info.DirectoryPath & "\Defaults\" & "FunnelCloud.jpg")
                 ' Closing flushes the file before wallpaper updates begin.
                 objWriter.Close()
                 ' After closing, one update runs at once instead of waiting a full timer interval,
